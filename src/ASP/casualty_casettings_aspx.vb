@@ -828,7 +828,7 @@ Namespace ASP
             Me.UpdatePanel1 = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control7))
             panel.ID = "UpdatePanel1"
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 100%; background-color: ''")
+            TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "width: 100%; background-color: ''")
             Me.__BuildControl__control8(panel.Triggers)
             Return panel
         End Function
@@ -870,7 +870,7 @@ Namespace ASP
             Me.UpdatePanel2 = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control10))
             panel.ID = "UpdatePanel2"
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 100%;")
+            TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "width: 100%;")
             ' No triggers and the default UpdateMode of Always, so this panel is re-rendered on
             ' every asynchronous postback from the page.
             Return panel
@@ -907,7 +907,7 @@ Namespace ASP
             Me.UpdatePanel3 = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control11))
             panel.ID = "UpdatePanel3"
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 100%; height: 100%")
+            TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "width: 100%; height: 100%")
             ' Like UpdatePanel2, it has no triggers and refreshes on every asynchronous postback.
             Return panel
         End Function
@@ -1118,7 +1118,7 @@ Namespace ASP
             Me.UpdatePanel4 = panel
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control12))
             panel.ID = "UpdatePanel4"
-            CType(panel, IAttributeAccessor).SetAttribute("style", "width: 100%; background-color: ''")
+            TryCast(CObj(panel), IAttributeAccessor)?.SetAttribute("style", "width: 100%; background-color: ''")
             Me.__BuildControl__control20(panel.Triggers)
             Return panel
         End Function
