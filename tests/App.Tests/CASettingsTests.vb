@@ -1,6 +1,3 @@
-Imports Cylaza.Mediware.CAS.Core
-Imports Cylaza.Mediware.CAS.Domain
-
 <Collection("Site")>
 Public Class CASettingsPageTests
 

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The page served as the start command serves it (start.sh), from a copy of the built site in a
-''' folder of the tests' own, with a database of its own.
+''' The page served as the start command serves it (start.sh), from a copy of the built site (src/ but its obj and
+''' App_Data) in a folder of the tests' own, with a database of its own.
 ''' </summary>
 Public Class SiteFixture
     Implements IDisposable
@@ -16,11 +16,13 @@ Public Class SiteFixture
             Root = Path.GetDirectoryName(Root)
         End While
         SiteFolder = Path.Combine(Path.GetTempPath(), "casettings-tests-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(SiteFolder, "bin"))
-        For Each dll In Directory.GetFiles(Path.Combine(Root, "src", "bin"), "*.dll")
-            File.Copy(dll, Path.Combine(SiteFolder, "bin", Path.GetFileName(dll)))
+        Dim source = Path.Combine(Root, "src")
+        For Each sourceFile In Directory.GetFiles(source, "*", SearchOption.AllDirectories)
+            Dim relative = sourceFile.Substring(source.Length + 1)
+            If relative.StartsWith("obj") OrElse relative.StartsWith("App_Data") Then Continue For
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(SiteFolder, relative)))
+            File.Copy(sourceFile, Path.Combine(SiteFolder, relative))
         Next
-        File.Copy(Path.Combine(Root, "src", "Web.config"), Path.Combine(SiteFolder, "Web.config"))
         AppDomain.CurrentDomain.SetData("DataDirectory", Path.Combine(SiteFolder, "App_Data") & Path.DirectorySeparatorChar)
 
         Dim port = FreePort()
