@@ -40,23 +40,34 @@ Public Class SiteFixture
         If line Is Nothing Then Throw New InvalidOperationException("start.sh ended before it served the page")
     End Sub
 
+    Private ReadOnly Property LogFile As String
+        Get
+            Return Path.Combine(SiteFolder, "App_Data", "Logs", "ErrorLog.txt")
+        End Get
+    End Property
+
+    Private ReadOnly Property DatabaseFile As String
+        Get
+            Return Path.Combine(SiteFolder, "App_Data", "CASettings.db")
+        End Get
+    End Property
+
     Public ReadOnly Property LogText As String
         Get
-            Dim logFile = Path.Combine(SiteFolder, "App_Data", "Logs", "ErrorLog.txt")
-            Return If(File.Exists(logFile), File.ReadAllText(logFile), "")
+            Return If(File.Exists(LogFile), File.ReadAllText(LogFile), "")
         End Get
     End Property
 
     ''' <summary>An empty log, and a new database from the schema and the stand-in master rows, as the start command makes it.</summary>
     Public Sub Reset()
-        File.Delete(Path.Combine(SiteFolder, "App_Data", "Logs", "ErrorLog.txt"))
-        File.Delete(Path.Combine(SiteFolder, "App_Data", "CASettings.db"))
+        File.Delete(LogFile)
+        File.Delete(DatabaseFile)
         Sql(File.ReadAllText(Path.Combine(Root, "src", "App_Data", "schema.sql")) & File.ReadAllText(Path.Combine(Root, "stubs", "seed.sql")))
     End Sub
 
     ''' <summary>Runs SQL on the site's database with the sqlite3 shell and returns what it prints.</summary>
     Public Function Sql(ByVal script As String) As String
-        Dim shell As New ProcessStartInfo("sqlite3", """" & Path.Combine(SiteFolder, "App_Data", "CASettings.db") & """") With {
+        Dim shell As New ProcessStartInfo("sqlite3", """" & DatabaseFile & """") With {
             .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
         Using sqlite = Process.Start(shell)
             sqlite.StandardInput.Write(script)
@@ -120,11 +131,15 @@ Public Class PageSession
 
     ''' <summary>The value of the input with this id, "" when it has none.</summary>
     Public Function Value(ByVal id As String) As String
-        Return If(Attribute(Regex.Match(Html, "<input [^>]*id=""" & id & """[^>]*>").Value, "value"), "")
+        Return If(Attribute(InputTag(id), "value"), "")
     End Function
 
     Public Function Checked(ByVal id As String) As Boolean
-        Return Regex.Match(Html, "<input [^>]*id=""" & id & """[^>]*>").Value.Contains("checked=")
+        Return InputTag(id).Contains("checked=")
+    End Function
+
+    Private Function InputTag(ByVal id As String) As String
+        Return Regex.Match(Html, "<input [^>]*id=""" & id & """[^>]*>").Value
     End Function
 
     Private Shared Function Attribute(ByVal tag As String, ByVal name As String) As String
