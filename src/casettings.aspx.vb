@@ -149,6 +149,7 @@ Partial Class Casualty_CASettings
         Catch ex As Exception
 
             objGenFunction.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to load pharmacies');", True)
 
         End Try
 
@@ -204,6 +205,7 @@ Partial Class Casualty_CASettings
         Catch ex As Exception
             Dim objGenFunc As New GenFunction
             objGenFunc.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to save settings');", True)
         End Try
     End Sub
 
