@@ -9,7 +9,6 @@ Partial Class Casualty_CASettings
     Implements System.Web.SessionState.IRequiresSessionState
 
     Private Sub LoadCAPAram()
-        Dim Paramdto As New CASettingsDto
         Dim LoadParamBLL As New CASettingsBLL
         Dim dtParam As New DataTable
         Dim dtPharmacy As New DataTable
@@ -137,7 +136,6 @@ Partial Class Casualty_CASettings
         Dim LoadParamBLL As New CASettingsBLL
         Dim objGenFunction As New GenFunction
         Dim dtPharmacy As New DataTable
-        Dim sSQL As New Text.StringBuilder
 
         Try
             dtPharmacy = LoadParamBLL.LoadPharmacy("", "")
@@ -173,14 +171,11 @@ Partial Class Casualty_CASettings
             tab1.Visible = False
             RunScript("$('#tabGeneral,#tabDocMarking,#tabVitals,#tabDefaultPharmacy').hide();$('#tabDoctor a').click();", True)
         End If
-        Dim objGenfunc As New GenFunction
     End Sub
 
     Private Sub SaveCAParam()
         Dim objParamDto As New CASettingsDto
         Dim objSaveParamBll As New CASettingsBLL
-        Dim lstParamDto As New List(Of CASettingsDto)
-        Dim iRow As Integer = 0
         Try
 
             objParamDto.PhOuCode = hdnphoucode.Value
@@ -291,24 +286,21 @@ Partial Class Casualty_CASettings
     End Sub
 
     Protected Sub btnSaveDefaultPharm_Click(sender As Object, e As EventArgs) Handles btnSaveDefaultPharm.Click
-        Dim objParamDto As New CASettingsDto
         Dim objSaveParamBll As New CASettingsBLL
         Dim lstParamDto As New List(Of CASettingsDto)
         Dim iRow As Integer = 0
-        Dim chkUsedParameter As HtmlInputCheckBox
-        With rptPharmacy
-            For Each rptItem As Object In rptPharmacy.Items
-                chkUsedParameter = rptItem.FindControl("chkSelelectPharmcy")
-                If rptItem.ItemType = ListItemType.AlternatingItem Or rptItem.ItemType = ListItemType.Item Then
-                    Dim objInputDto As New CASettingsDto
-                    If chkUsedParameter.Checked Then
-                        iRow = 1
-                        objInputDto.PharmacyCode = CType(rptItem.FindControl("hdnphcode"), HtmlInputHidden).Value
-                        lstParamDto.Add(objInputDto)
-                    End If
+        Dim chkSelectPharmacy As HtmlInputCheckBox
+        For Each rptItem As Object In rptPharmacy.Items
+            chkSelectPharmacy = rptItem.FindControl("chkSelelectPharmcy")
+            If rptItem.ItemType = ListItemType.AlternatingItem Or rptItem.ItemType = ListItemType.Item Then
+                Dim objInputDto As New CASettingsDto
+                If chkSelectPharmacy.Checked Then
+                    iRow = 1
+                    objInputDto.PharmacyCode = CType(rptItem.FindControl("hdnphcode"), HtmlInputHidden).Value
+                    lstParamDto.Add(objInputDto)
                 End If
-            Next
-        End With
+            End If
+        Next
         If iRow = 0 Then
             RunScript("$('#tabDefaultPharmacy').click();", True)
             RunScript("ShowError('Info','Please Select atleast one pharmacy');$('#tabDefaultPharmacy').click();", True)
